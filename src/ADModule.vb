@@ -1,4 +1,16 @@
 Module ADModule
+    'SESSION (form tag and host) ..
+    Public dsnCompType As String
+    Public dsnCompStr As String
+    Public sMenudesc As String
+    Public sFormname As String
+    Public sFormpara As String
+    Public sAccess As String
+    Public sLinkDoc As String
+    Public sComponentPath As String
+    Public sConnName As String
+    Public sRelDTTM As String
+
     'ADCOMPANY ..
     Public sCompCode As Double = 0
     Public sCompName As String
@@ -67,6 +79,15 @@ Module ADModule
     Public DTItems As DataTable
 
     Private mQuery As String
+
+    Public Sub Main()
+        Para2Var(Command())
+        InitComp()
+        sComponentPath = Application.StartupPath
+        sConnName = New MySqlConnector.MySqlConnectionStringBuilder(dsnCompStr).Database
+        sRelDTTM = Format(System.IO.File.GetLastWriteTime(Application.ExecutablePath), "yyyyMMdd HH:mm")
+        Application.Run(New ADBranches)
+    End Sub
 
     Private Function SqlStr(ByVal mValue As Object) As String
         SqlStr = Replace(CStr(mValue), "'", "''")

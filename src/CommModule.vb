@@ -1,9 +1,45 @@
 Imports System.Data.SqlClient
+Imports MySqlConnector
 
 Module CommModule
     Private TmpCm As New SqlCommand
     Private TmpDr As SqlDataReader
     Private mQuery As String
+
+    ' Data access: every call opens its own connection on the given connection string. The
+    ' company type names the provider; only MYSQL is served, so it is not looked at.
+    Public Function GetData(ByVal m_comptype As String, ByVal m_compstr As String, ByVal m_query As String) As DataTable
+        GetData = New DataTable
+        Try
+            Using mConn As New MySqlConnection(m_compstr)
+                Using mAdapter As New MySqlDataAdapter(m_query, mConn)
+                    mAdapter.Fill(GetData)
+                End Using
+            End Using
+        Catch ex As Exception
+            MsgBox(ex.Message, , "ERROR")
+            GetData = New DataTable
+        End Try
+    End Function
+
+    Public Function Exec_SQL(ByVal m_comptype As String, ByVal m_compstr As String, ByVal m_query As String) As String
+        Exec_SQL = ""
+        Try
+            Using mConn As New MySqlConnection(m_compstr)
+                mConn.Open()
+                Using mCmd As New MySqlCommand(m_query, mConn)
+                    mCmd.ExecuteNonQuery()
+                End Using
+            End Using
+        Catch ex As Exception
+            Exec_SQL = ex.Message
+        End Try
+    End Function
+
+    Public Function Check_TranExist(ByVal m_comptype As String, ByVal m_compstr As String, ByVal m_table As String, ByVal m_where As String) As Boolean
+        mQuery = "select * from " & m_table & " where " & m_where
+        Check_TranExist = GetData(m_comptype, m_compstr, mQuery).Rows.Count > 0
+    End Function
 
     Public Function calcDiv(ByVal f_numeric1 As Double, ByVal f_numeric2 As Double) As Double
         If f_numeric1 <> 0 And f_numeric2 <> 0 Then
