@@ -1,0 +1,63 @@
+#!/usr/bin/env bash
+# Set-up shared by both commands: the Debian packages, a private MariaDB loaded from
+# src/ADBRANCHES.sql, a display, and stubs/ first on PATH. Then:
+#   bash run.sh test          builds the program and runs the tests
+#   bash run.sh start [TAG]   builds and starts the program (TAG: a form tag; full access by default)
+set -euo pipefail
+root=$(cd "$(dirname "$0")" && pwd)
+cd "$root"
+
+pkgs="mono-runtime mono-devel libmono-system-windows-forms4.0-cil libmono-system-data4.0-cil
+  libmono-system-drawing4.0-cil mariadb-server xvfb xdotool"
+missing=$(for p in $pkgs; do dpkg -s "$p" >/dev/null 2>&1 || echo "$p"; done)
+if [ -n "$missing" ]; then
+  sudo=""; [ "$(id -u)" = 0 ] || sudo=sudo
+  $sudo apt-get update -qq
+  $sudo env DEBIAN_FRONTEND=noninteractive apt-get install -y -qq $missing
+fi
+
+db="$root/.db"
+port=${ADBRANCHES_DB_PORT:-3307}
+mkdir -p "$db"
+cat > "$db/my.cnf" <<EOF
+[mysqld]
+datadir=$db/data
+socket=$db/mysqld.sock
+pid-file=$db/mysqld.pid
+port=$port
+bind-address=127.0.0.1
+skip-name-resolve
+lower_case_table_names=1
+$([ "$(id -u)" = 0 ] && echo user=root)
+[client]
+socket=$db/mysqld.sock
+EOF
+sql() { mariadb --defaults-file="$db/my.cnf" "$@"; }
+[ -d "$db/data/mysql" ] || mariadb-install-db --defaults-file="$db/my.cnf" >"$db/install.log"
+if ! mariadb-admin --defaults-file="$db/my.cnf" ping >/dev/null 2>&1; then
+  setsid /usr/sbin/mariadbd --defaults-file="$db/my.cnf" >"$db/server.log" 2>&1 &
+  for _ in $(seq 60); do mariadb-admin --defaults-file="$db/my.cnf" ping >/dev/null 2>&1 && break; sleep 0.5; done
+fi
+if ! sql -e "use adbranches" 2>/dev/null; then
+  sql -e "create database adbranches; create user adbranches@'127.0.0.1' identified by 'adbranches';
+    grant all on adbranches.* to adbranches@'127.0.0.1';"
+  sql adbranches < src/ADBRANCHES.sql
+fi
+export ADBRANCHES_CSTR="Server=127.0.0.1;Port=$port;Database=adbranches;Uid=adbranches;Pwd=adbranches"
+
+if [ -z "${DISPLAY:-}" ]; then
+  export DISPLAY=:99
+  [ -e /tmp/.X11-unix/X99 ] || setsid Xvfb :99 -screen 0 1280x1024x24 >/dev/null 2>&1 &
+  for _ in $(seq 20); do [ -e /tmp/.X11-unix/X99 ] && break; sleep 0.5; done
+fi
+export PATH="$root/stubs:$PATH"
+
+case "${1:-}" in
+  test) dotnet test tests ;;
+  start)
+    dotnet build src -v q -nologo
+    tag="<CTYPE>MYSQL</CTYPE><CSTR>$ADBRANCHES_CSTR</CSTR><CID>1</CID><BID>1</BID><UID>ADMIN</UID>"
+    tag+="<MDES>Branch Locations</MDES><ACCESS>1111</ACCESS>"
+    exec mono src/bin/Debug/net48/ADBRANCHES.exe "${2:-$tag}" ;;
+  *) echo "usage: bash run.sh test | start [TAG]" >&2; exit 2 ;;
+esac
