@@ -47,7 +47,7 @@ export ADBRANCHES_CSTR="Server=127.0.0.1;Port=$port;Database=adbranches;Uid=adbr
 
 if [ -z "${DISPLAY:-}" ]; then
   export DISPLAY=:99
-  [ -e /tmp/.X11-unix/X99 ] || setsid Xvfb :99 -screen 0 1280x1024x24 >/dev/null 2>&1 &
+  [ -e /tmp/.X11-unix/X99 ] || { setsid Xvfb :99 -screen 0 1280x1024x24 >/dev/null 2>&1 & }
   for _ in $(seq 20); do [ -e /tmp/.X11-unix/X99 ] && break; sleep 0.5; done
 fi
 export PATH="$root/stubs:$PATH"
