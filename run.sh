@@ -17,7 +17,7 @@ if [ -n "$missing" ]; then
 fi
 
 db="$root/.db"
-port=${ADBRANCHES_DB_PORT:-3307}
+port=3307
 mkdir -p "$db"
 cat > "$db/my.cnf" <<EOF
 [mysqld]
