@@ -1,6 +1,6 @@
 #!/usr/bin/env bash
 # Set-up shared by both commands: the Debian packages, a private MariaDB loaded from
-# src/ADBRANCHES.sql, a display, and stubs/ first on PATH. Then:
+# src/ADBRANCHES.sql, a display (Xvfb when none answers), and stubs/ first on PATH. Then:
 #   bash run.sh test          builds the program and runs the tests
 #   bash run.sh start [TAG]   builds and starts the program (TAG: a form tag; full access by default)
 set -euo pipefail
@@ -45,10 +45,14 @@ if ! sql -e "use adbranches" 2>/dev/null; then
 fi
 export ADBRANCHES_CSTR="Server=127.0.0.1;Port=$port;Database=adbranches;Uid=adbranches;Pwd=adbranches"
 
-if [ -z "${DISPLAY:-}" ]; then
-  export DISPLAY=:99
-  [ -e /tmp/.X11-unix/X99 ] || { setsid Xvfb :99 -screen 0 1280x1024x24 >/dev/null 2>&1 & }
-  for _ in $(seq 20); do [ -e /tmp/.X11-unix/X99 ] && break; sleep 0.5; done
+# A display that answers is used (DISPLAY, else the last Xvfb's in .db/display); else Xvfb
+# picks a free display number and writes it to .db/display.
+[ -n "${DISPLAY:-}" ] || [ ! -s "$db/display" ] || export DISPLAY=":$(cat "$db/display")"
+if ! xdotool getdisplaygeometry >/dev/null 2>&1; then
+  rm -f "$db/display"
+  { setsid Xvfb -displayfd 3 -screen 0 1280x1024x24 3>"$db/display" >"$db/xvfb.log" 2>&1 & }
+  for _ in $(seq 40); do [ -s "$db/display" ] && break; sleep 0.5; done
+  export DISPLAY=":$(cat "$db/display")"
 fi
 export PATH="$root/stubs:$PATH"
 
