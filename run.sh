@@ -33,10 +33,11 @@ $([ "$(id -u)" = 0 ] && echo user=root)
 socket=$db/mysqld.sock
 EOF
 sql() { mariadb --defaults-file="$db/my.cnf" "$@"; }
+db_up() { mariadb-admin --defaults-file="$db/my.cnf" ping >/dev/null 2>&1; }
 [ -d "$db/data/mysql" ] || mariadb-install-db --defaults-file="$db/my.cnf" >"$db/install.log"
-if ! mariadb-admin --defaults-file="$db/my.cnf" ping >/dev/null 2>&1; then
+if ! db_up; then
   setsid /usr/sbin/mariadbd --defaults-file="$db/my.cnf" >"$db/server.log" 2>&1 &
-  for _ in $(seq 60); do mariadb-admin --defaults-file="$db/my.cnf" ping >/dev/null 2>&1 && break; sleep 0.5; done
+  for _ in $(seq 60); do db_up && break; sleep 0.5; done
 fi
 if ! sql -e "use adbranches" 2>/dev/null; then
   sql -e "create database adbranches; create user adbranches@'127.0.0.1' identified by 'adbranches';
