@@ -121,9 +121,9 @@ Module CommModule
         End If
 
         If UCase(m_string).Contains(UCase(m_elementfm)) = True Then
-            mIndex = m_string.ToUpper().IndexOf(m_elementfm)
+            mIndex = m_string.ToUpper().IndexOf(UCase(m_elementfm))
             mIndex = mIndex + Len(m_elementfm) + 1
-            mIndex1 = m_string.ToUpper().IndexOf(m_elementto)
+            mIndex1 = m_string.ToUpper().IndexOf(UCase(m_elementto), CInt(mIndex) - 1)
             mLen = mIndex1 - mIndex + 1
             If mIndex1 >= mIndex Then
                 mElement = ""

@@ -269,6 +269,8 @@ Public Class BranchTests
         Assert.Equal("ADMIN", GetElement(formTag, "<UID>", "</UID>"))
         Assert.Equal("", GetElement(formTag, "<MDES>", "</MDES>"))
         Assert.Equal("", GetElement(formTag, "<YID>", "</YID>"))
+        Assert.Equal("ADMIN", GetElement(formTag, "<uid>", "</Uid>"))
+        Assert.Equal("2", GetElement("a=1;b=2;", "b=", ";"))
     End Sub
 
     <Fact>
