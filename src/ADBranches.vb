@@ -330,6 +330,7 @@ Public Class ADBranches
         End If
 
         mQuery = "brancode=" & Val(brancode.Text) & " "
+        mErrMessage = ""
 
         ' A row with this code already exists when editing, so the insert is skipped and only the
         ' update below runs.
@@ -405,8 +406,8 @@ AfterSave:
     End Sub '===== 
     '-------------------------------------------------------------------
     Private Sub FindNow()
-        ' Every call resets brancode to 0, including the one made for each keystroke in FindStr.
-        brancode.Text = 0
+        ' brancode goes back to 0 only while no stored branch is shown or edited (CurRec 0).
+        If CurRec <= 0 Then brancode.Text = 0
 
         ' SetupGridFindView sets widths by column index, and the double-click handler reads the
         ' BranchId alias, so keep this column order and these aliases.

@@ -167,6 +167,12 @@ Public Class BranchTests
         DoubleClickRow(0)
         f.cmdEdt.PerformClick()
         f.brandesc.Text = "St. John's\East"
+        ' Typing in the find box keeps the edited branch, and a failed save (here an unknown
+        ' database) leaves no error behind to skip the next one.
+        f.FindStr.Text = "Old"
+        dsnCompStr = ConnectionString & ";Database=none"
+        Assert.Contains("none", Messages(Sub() f.cmdSav.PerformClick()))
+        dsnCompStr = ConnectionString
         Assert.Equal("", Messages(Sub() f.cmdSav.PerformClick()))
         Dim saved = Rows("select brancode,brandesc,entruser,updtuser,length(updtdttm) from adbranches")
         Assert.Equal(1, saved.Count)
