@@ -382,7 +382,7 @@ AfterSave:
 
         ' After a save the form returns to browse mode.
         AddMode = VariantType.Empty
-        CurRec = Microsoft.VisualBasic.VariantType.Null
+        CurRec = Microsoft.VisualBasic.VariantType.Empty
 
         ' FindNow sets brancode to 0 before RefrForm reloads.
         FindNow()
