@@ -66,7 +66,7 @@ Public Class ADBranches
         End Select
     End Function 'ProcessCmdKey
     '-------------------------------------------------------------------
-    Private Sub GLChrtCtrl_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub ADBranches_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim sver As String = ""
         Dim sComp As String = Me.GetType.Assembly.GetName.Name
         Dim sPath As String
