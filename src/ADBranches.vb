@@ -47,7 +47,7 @@ Public Class ADBranches
                     ' Matching is on the exact type name, so controls derived from these types
                     ' keep the default Enter handling. Because this runs before the control sees
                     ' the key, Enter never adds a line in the multiline address box.
-                    Select Case .GetType().Name.Trim().ToString().ToUpper
+                    Select Case .GetType().Name.ToUpper
                         Case "TextBox".ToUpper
                             SendKeys.Send("{tab}")
                             Return True
@@ -298,9 +298,6 @@ Public Class ADBranches
         End If
 
         Dim dtTmp As DataTable
-        Dim cMaxTitle As VariantType
-        Dim Msg As VariantType
-        Dim todyDt As Date
 
         ' Code 0 marks a new branch. The new code is the highest stored code plus 1, so 7 becomes
         ' 8. When the table is empty, MAX returns NULL and the code becomes 1.
@@ -319,7 +316,7 @@ Public Class ADBranches
         End If
 
         If misErrors <= 0 And Val(brancode.Text) <= 0 Then
-            Msg = MsgBox("Code not properly generated!", , "WARNING")
+            MsgBox("Code not properly generated!", , "WARNING")
 
             misErrors += 1
         End If
@@ -424,7 +421,6 @@ AfterSave:
         End If
         mFindQuery += "order by brancode "
 
-        dtFindHelpData = New DataTable("FindHelpData")
         dtFindHelpData = GetData(dsnCompType, dsnCompStr, mFindQuery)
 
         GridFind.DataSource = dtFindHelpData.DefaultView

@@ -126,7 +126,6 @@ Module CommModule
             mIndex1 = m_string.ToUpper().IndexOf(UCase(m_elementto), CInt(mIndex) - 1)
             mLen = mIndex1 - mIndex + 1
             If mIndex1 >= mIndex Then
-                mElement = ""
                 mElement = Mid(m_string, mIndex, mLen)
                 GetElement = mElement
                 Exit Function
