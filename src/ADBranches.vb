@@ -131,7 +131,7 @@ Public Class ADBranches
             fbrposid.Text = ""
             brancurrency.Text = ""
             targvalue.Text = 0.0
-            Taxregno.Text = ""
+            taxregno.Text = ""
 
             ' CurRec 0 means no stored branch is chosen, so the fields stay cleared.
             If CurRec <= 0 Then   ' Means form just got active
@@ -462,7 +462,7 @@ AfterSave:
     '-------------------------------------------------------------------
     Private Sub GridFind_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles GridFind.CellDoubleClick
         With GridFind
-            If .Rows.Count > 0 And e.RowIndex >= 0 Then   ' Fisrt Row is the header
+            If .Rows.Count > 0 And e.RowIndex >= 0 Then   ' Row -1 is the header
                 If IsDBNull(.Rows(e.RowIndex).Cells("BranchId").Value) Then
                 Else
                     brancode.Text = .Rows(e.RowIndex).Cells("BranchId").Value
