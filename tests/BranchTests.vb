@@ -71,7 +71,7 @@ Public Class BranchTests
     End Sub
 
     <Fact>
-    Public Sub Job01_StartShowsCompanyUserAndConnectionInTitleAndStatusBar()
+    Public Sub Start_ShowsCompanyUserAndConnectionInTitleAndStatusBar()
         Sql("delete from adcompany")
         Sql("insert into adcompany(compcode,compname) values(1,'Acme Trading')")
         Dim exe = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "ADBRANCHES.exe")
@@ -89,7 +89,7 @@ Public Class BranchTests
     End Sub
 
     <Fact>
-    Public Sub Job02_ListShowsActiveBranchesByCode()
+    Public Sub List_ShowsActiveBranchesByCode()
         Seed("3,'Gamma',30,0", "1,'Alpha',10,null", "2,'Beta',20,1")
         Open()
         Assert.Equal({"BranchId", "BranchName", "TargValue"}, f.GridFind.Columns.Cast(Of DataGridViewColumn).Select(Function(c) c.Name))
@@ -98,7 +98,7 @@ Public Class BranchTests
     End Sub
 
     <Fact>
-    Public Sub Job03_FindNarrowsListToNamesContainingText()
+    Public Sub Find_NarrowsListToNamesContainingText()
         Seed("1,'Karachi North',0,0", "2,'Lahore',0,0", "3,'Karachi South',0,0")
         Open()
         f.FindStr.Text = "karachi"
@@ -109,7 +109,7 @@ Public Class BranchTests
     End Sub
 
     <Fact>
-    Public Sub Job04_DoubleClickLoadsEveryField()
+    Public Sub DoubleClick_LoadsEveryField()
         Seed()
         Sql("insert into adbranches values(4,'Main','1 Mall Rd','042-1','0300-1','main@acme.example','Lahore'," &
             "'Pakistan','POS9','PKR','NTN-77',1500.5,0,'ADMIN','20260101 09:00',null,null)")
@@ -123,7 +123,7 @@ Public Class BranchTests
     End Sub
 
     <Fact>
-    Public Sub Job05_NextAndPreviousStepThroughCodesIncludingCancelled()
+    Public Sub NextAndPrevious_StepThroughCodesIncludingCancelled()
         Seed("1,'Alpha',0,0", "2,'Beta',0,1", "5,'Epsilon',0,0")
         Open()
         f.cmdNext.PerformClick()
@@ -140,7 +140,7 @@ Public Class BranchTests
     End Sub
 
     <Fact>
-    Public Sub Job06_NewAndSaveInsertsNextCodeWithEveryField()
+    Public Sub NewAndSave_InsertsNextCodeWithEveryField()
         Seed()
         Open()
         f.cmdNew.PerformClick()
@@ -160,7 +160,7 @@ Public Class BranchTests
     End Sub
 
     <Fact>
-    Public Sub Job07_EditAndSaveUpdatesSameRowDroppingQuotesKeepingBackslashes()
+    Public Sub EditAndSave_UpdatesSameRowDroppingQuotesKeepingBackslashes()
         Seed("7,'Old Name',0,0")
         Sql("update adbranches set entruser='CLERK' where brancode=7")
         Open()
@@ -180,7 +180,7 @@ Public Class BranchTests
     End Sub
 
     <Fact>
-    Public Sub Job08_UndoDropsTypedTextAndReturnsToBrowsing()
+    Public Sub Undo_DropsTypedTextAndReturnsToBrowsing()
         Seed("3,'Kept',0,0")
         Open()
         DoubleClickRow(0)
@@ -193,7 +193,7 @@ Public Class BranchTests
     End Sub
 
     <Fact>
-    Public Sub Job09_AccessFlagsEnableNewAndEdit()
+    Public Sub AccessFlags_EnableNewAndEdit()
         Seed("1,'Alpha',0,0")
         Open("0100")
         Assert.False(f.cmdNew.Enabled)
@@ -206,7 +206,7 @@ Public Class BranchTests
     End Sub
 
     <Fact>
-    Public Sub Job10_EnterInTextBoxMovesToNextFieldOtherKeysHandedOn()
+    Public Sub EnterInTextBox_MovesToNextFieldOtherKeysHandedOn()
         Seed()
         Open()
         f.cmdNew.PerformClick()
@@ -232,7 +232,7 @@ Public Class BranchTests
     End Sub
 
     <Fact>
-    Public Sub Job11_CloseAndExitCloseTheForm()
+    Public Sub CloseAndExit_CloseTheForm()
         Seed()
         Open()
         f.cmdExt.PerformClick()
@@ -248,7 +248,7 @@ Public Class BranchTests
     End Function
 
     <Fact>
-    Public Sub Job12_WebLinkOpensSiteInBrowser()
+    Public Sub WebLink_OpensSiteInBrowser()
         Seed()
         Open()
         Dim log = IO.Path.GetTempFileName()
